@@ -52,7 +52,12 @@ Public Class Frm買掛売掛明細
         gudtOutTable_1 = New DataTable
     End Sub
 
-    Private Sub Frm買掛売掛明細_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
+    '表示のたびに抽出する（Shown は初回しか起きない）
+    Private Sub Frm買掛売掛明細_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.VisibleChanged
+        If Visible Then BeginInvoke(New MethodInvoker(AddressOf sub抽出実行))
+    End Sub
+
+    Private Sub sub抽出実行()
 
         pgb進捗.Value = 0
         Refresh()

@@ -519,6 +519,8 @@ Public Class mFrmMT0891
             ' closes and ends the program.
             .ShowDialog()
 
+            ' Mono ignores Close on a disabled form.
+            Me.Enabled = True
             Me.Close()
 
         End With
@@ -1729,7 +1731,8 @@ Public Class mFrmMT0891
 
         Dim data As IDataObject = Clipboard.GetDataObject()
 
-        If data.GetDataPresent(DataFormats.Bitmap) Then
+        ' Under Mono an empty clipboard gives Nothing rather than an empty data object.
+        If data IsNot Nothing AndAlso data.GetDataPresent(DataFormats.Bitmap) Then
 
             Dim bitmap As Bitmap = CType(data.GetData(DataFormats.Bitmap), Bitmap)
             If gobjCommDB.gintSYS_TYPE = 0 Then

@@ -1,0 +1,10 @@
+#!/bin/sh
+# Stand-in for the shop's printer (a device): CUPS with Debian's printer-driver-cups-pdf.
+# The queue "PDF" is made the default printer; each job is written as a PDF file
+# (in the HOME/PDF folder of the user who printed, as cups-pdf.conf sets).
+set -e
+pgrep -x cupsd >/dev/null || /usr/sbin/cupsd
+for i in 1 2 3 4 5 6 7 8 9 10; do lpstat -r >/dev/null 2>&1 && break; sleep 1; done
+lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd
+lpadmin -d PDF
+echo "Printer stand-in ready: CUPS queue PDF (default)"
