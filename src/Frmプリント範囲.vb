@@ -127,6 +127,8 @@ Public Class Frmプリント範囲
     End Sub
 
     Private Sub txt_Enter(ByVal sender As Object, ByVal e As EventArgs)
+        '戻されたときは戻した側のメッセージを残す
+        If mblnChk_Cancel Then Exit Sub
         CntFP.mcntFPstrMsg = gudt項目Data((CInt(CType(sender, Control).Tag) + 1) \ 2).mstrMemo1.TrimEnd
         CntFP.cntsubFP_Disp(5)
     End Sub
@@ -194,6 +196,11 @@ Public Class Frmプリント範囲
         Return Not mblnERR_On
 
     End Function
+
+    '入力が戻されていても閉じられるようにする
+    Private Sub Frmプリント範囲_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        e.Cancel = False
+    End Sub
 
     Public Sub subFkey_Function()
         For i As Integer = 1 To 24

@@ -22,7 +22,7 @@ Friend Module 起動
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(str初期設定))
         IO.File.WriteAllText(str初期設定, If(str設定変更 Is Nothing, mstr初期設定, str設定変更(mstr初期設定)))
         If bln画面定義を消す Then IO.File.Delete(str画面定義)
-        Environment.CurrentDirectory = str起動フォルダ
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
 
         Dim th As New Thread(Sub()
                                  'モジュールの変数を起動時の状態へ
@@ -52,7 +52,7 @@ Friend Module 起動
                              End Sub)
         th.SetApartmentState(ApartmentState.STA)
         th.Start()
-        Assert.True(th.Join(60000), "プログラムが終わらない")
+        Assert.True(th.Join(60000), "プログラムが終わらない " & If(mex Is Nothing, "", mex.ToString))
         If mex IsNot Nothing Then Throw New Exception("画面操作中の例外", mex)
 
     End Sub
@@ -73,6 +73,33 @@ Friend Module 起動
             End Sub
         AddHandler frm.VisibleChanged, h
     End Sub
+
+    ''' <summary>次に開く（まだ開いていない）画面が出たら一度だけ 操作 を行う</summary>
+    Friend Sub sub次の画面(ByVal 操作 As Action(Of Form))
+        Dim frm既存 As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList
+        Dim tmr As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 Dim frm As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso Not frm既存.Contains(f))
+                                 If frm Is Nothing Then Exit Sub
+                                 tmr.Dispose()
+                                 Try
+                                     操作(frm)
+                                 Catch ex As Exception
+                                     sub例外(Nothing, New ThreadExceptionEventArgs(ex))
+                                 End Try
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    ''' <summary>画面の中のコントロール（入れ子も）</summary>
+    Friend Function fncコントロール(Of T As Control)(ByVal ctl As Control) As List(Of T)
+        Dim lst As New List(Of T)
+        For Each c As Control In ctl.Controls
+            If TypeOf c Is T Then lst.Add(CType(c, T))
+            lst.AddRange(fncコントロール(Of T)(c))
+        Next
+        Return lst
+    End Function
 
     Private Sub sub例外(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
         If mex Is Nothing Then mex = e.Exception
