@@ -101,6 +101,20 @@ Friend Module 起動
         Return lst
     End Function
 
+    ''' <summary>条件を入れて F12、問合せ画面が出たら 操作 を行って F1 で戻る</summary>
+    Friend Sub sub問合せ(ByVal str帳合先 As String, ByVal strFrom As String, ByVal strTo As String, ByVal 操作 As Action)
+        With gFrmプリント範囲
+            sub入力(.txt日付From, strFrom)
+            sub入力(.txt日付To, strTo)
+            sub入力(.txt仕入先From, str帳合先)
+            sub表示時(Frm問合せ, Sub()
+                                  操作()
+                                  Frm問合せ.CntFP.cntFkey_Down_Chk(1)
+                              End Sub)
+            .CntFP.cntFkey_Down_Chk(12)
+        End With
+    End Sub
+
     Private Sub sub例外(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
         If mex Is Nothing Then mex = e.Exception
         Application.Exit()
