@@ -74,12 +74,12 @@ Friend Module 起動
         AddHandler frm.VisibleChanged, h
     End Sub
 
-    ''' <summary>次に開く（まだ開いていない）画面が出たら一度だけ 操作 を行う</summary>
+    ''' <summary>次に開く（まだ開いていない）画面が出たら、いちばん上の画面に一度だけ 操作 を行う</summary>
     Friend Sub sub次の画面(ByVal 操作 As Action(Of Form))
         Dim frm既存 As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList
         Dim tmr As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler tmr.Tick, Sub()
-                                 Dim frm As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso Not frm既存.Contains(f))
+                                 Dim frm As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso Not frm既存.Contains(f))
                                  If frm Is Nothing Then Exit Sub
                                  tmr.Dispose()
                                  Try
