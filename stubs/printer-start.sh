@@ -4,7 +4,7 @@
 # (in the HOME/PDF folder of the user who printed, as cups-pdf.conf sets).
 set -e
 pgrep -x cupsd >/dev/null || /usr/sbin/cupsd
-for i in 1 2 3 4 5 6 7 8 9 10; do lpstat -r >/dev/null 2>&1 && break; sleep 1; done
+for i in $(seq 1 30); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 1; done
 lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd
 lpadmin -d PDF
 echo "Printer stand-in ready: CUPS queue PDF (default)"
