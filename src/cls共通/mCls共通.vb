@@ -131,6 +131,7 @@ Namespace cls共通
             Using dlg As New SaveFileDialog
                 dlg.Title = mstrCSV_Write_Title
                 dlg.InitialDirectory = fncフルパス(mstrCSV_Write_Path)
+                IO.Directory.CreateDirectory(dlg.InitialDirectory)
                 dlg.FileName = mstrCSV_Write_Name
                 dlg.Filter = mstrCSV_Write_Filter
                 If dlg.ShowDialog() <> DialogResult.OK Then
