@@ -48,11 +48,11 @@ Public Class Frmプリント範囲
         gdtbBumon = cls共通.mCls共通.fncSQL(mcnnMate, "select bumon_cd, bumon_name from m_bumon where kaisya = @p0 order by bumon_cd", gintIni会社)
         glngIni担当者 = mdlMT0891.glngIni担当者
 
-        sub項目登録(1, lbl店舗, txt店舗From, txt店舗To, Nothing)
-        sub項目登録(2, lbl年月, txt年月From, Nothing, lbl年月Note)
-        sub項目登録(3, lbl日付, txt日付From, txt日付To, lbl日付Note)
-        sub項目登録(7, lbl仕入先, txt仕入先From, Nothing, Nothing)
-        sub項目登録(14, lblレポート, txtレポートFrom, Nothing, lblレポートNote)
+        sub項目登録(1, lbl店舗, {txt店舗From, txt店舗To}, {lbl店舗NmFrom, lbl店舗NmTo}, Nothing)
+        sub項目登録(2, lbl年月, {txt年月From, Nothing}, {Nothing, Nothing}, lbl年月Note)
+        sub項目登録(3, lbl日付, {txt日付From, txt日付To}, {Nothing, Nothing}, lbl日付Note)
+        sub項目登録(7, lbl仕入先, {txt仕入先From, Nothing}, {lbl仕入先NmFrom, Nothing}, Nothing)
+        sub項目登録(14, lblレポート, {txtレポートFrom, Nothing}, {Nothing, Nothing}, lblレポートNote)
 
         '年月は当月、日付は当月の初日と末日
         Dim dtm当月 As Date = DateSerial(Today.Year, Today.Month, 1)
@@ -75,46 +75,43 @@ Public Class Frmプリント範囲
 
     End Sub
 
-    '画面定義に従って項目を配置する
-    Private Sub sub項目登録(ByVal intNo As Integer, ByVal lbl As Label, ByVal txtFrom As NnsTextBox.NnsTextBox,
-                        ByVal txtTo As NnsTextBox.NnsTextBox, ByVal lblNote As Label)
+    '画面定義に従って項目を配置する（txt・lblNm は From, To の順。名称は店舗・仕入先だけ）
+    Private Sub sub項目登録(ByVal intNo As Integer, ByVal lbl As Label, ByVal txt() As NnsTextBox.NnsTextBox,
+                        ByVal lblNm() As Label, ByVal lblNote As Label)
 
         Dim udt As 項目Data = gudt項目Data(intNo)
         Dim blnUse As Boolean = (udt.mintFlag = 1)
         Dim intX As Integer = udt.mintPosX + lbl.Width
 
         mlbl項目(intNo) = lbl
-        mtxtFrom(intNo) = txtFrom
-        mtxtTo(intNo) = txtTo
+        mtxtFrom(intNo) = txt(0)
+        mtxtTo(intNo) = txt(1)
         mlblNote(intNo) = lblNote
 
         lbl.Text = udt.mstrName
         lbl.Location = New Point(udt.mintPosX, udt.mintPosY)
         lbl.Visible = blnUse
 
-        For Each txt As NnsTextBox.NnsTextBox In {txtFrom, txtTo}
-            If txt Is Nothing Then Continue For
-            txt.Tag = If(txt Is txtFrom, intNo * 2 - 1, intNo * 2)
-            txt.Location = New Point(intX, udt.mintPosY - 2)
-            txt.Text = CStr(If(txt Is txtFrom, udt.mlngInitFrom, udt.mlngInitTo))
-            txt.NnsMaxByte = udt.mintNnsMaxByte
-            txt.NnsMinValue = udt.mlngInitFrom
-            txt.NnsMaxValue = udt.mlngInitTo
-            txt.TabIndex = udt.mintIndex * 2 + If(txt Is txtFrom, 0, 1)
-            txt.TabStop = (udt.mintTabStop = 1)
-            txt.Visible = blnUse And (txt Is txtFrom Or udt.mintToTxtFlag = 1)
-            intX += txt.Width
-            AddHandler txt.Enter, AddressOf txt_Enter
-            AddHandler txt.Validating, AddressOf txt_Validating
+        For i As Integer = 0 To 1
+            If txt(i) Is Nothing Then Continue For
+            txt(i).Tag = intNo * 2 - 1 + i
+            txt(i).Location = New Point(intX, udt.mintPosY - 2)
+            txt(i).Text = CStr(If(i = 0, udt.mlngInitFrom, udt.mlngInitTo))
+            txt(i).NnsMaxByte = udt.mintNnsMaxByte
+            txt(i).NnsMinValue = udt.mlngInitFrom
+            txt(i).NnsMaxValue = udt.mlngInitTo
+            txt(i).TabIndex = udt.mintIndex * 2 + i
+            txt(i).TabStop = (udt.mintTabStop = 1)
+            txt(i).Visible = blnUse And (i = 0 Or udt.mintToTxtFlag = 1)
+            intX += txt(i).Width
+            AddHandler txt(i).Enter, AddressOf txt_Enter
+            AddHandler txt(i).Validating, AddressOf txt_Validating
 
-            '店舗・仕入先は名称を右に表示する
-            For Each lblNm As Label In {lbl店舗NmFrom, lbl店舗NmTo, lbl仕入先NmFrom}
-                If lblNm.Name = txt.Name.Replace("txt", "lbl").Replace("From", "NmFrom").Replace("To", "NmTo") Then
-                    lblNm.Location = New Point(intX, udt.mintPosY)
-                    lblNm.Visible = txt.Visible
-                    intX += lblNm.Width
-                End If
-            Next
+            If lblNm(i) IsNot Nothing Then
+                lblNm(i).Location = New Point(intX, udt.mintPosY)
+                lblNm(i).Visible = txt(i).Visible
+                intX += lblNm(i).Width
+            End If
             intX += 8
         Next
 
@@ -146,17 +143,10 @@ Public Class Frmプリント範囲
 
     '店舗・仕入先の名称
     Private Sub sub名称表示()
-        lbl店舗NmFrom.Text = fnc名称(gdtbTenpo, txt店舗From.Text)
-        lbl店舗NmTo.Text = fnc名称(gdtbTenpo, txt店舗To.Text)
-        lbl仕入先NmFrom.Text = fnc名称(gdtbSiire, txt仕入先From.Text)
+        lbl店舗NmFrom.Text = cls共通.mCls共通.fncマスタ名称(gdtbTenpo, txt店舗From.Text)
+        lbl店舗NmTo.Text = cls共通.mCls共通.fncマスタ名称(gdtbTenpo, txt店舗To.Text)
+        lbl仕入先NmFrom.Text = cls共通.mCls共通.fncマスタ名称(gdtbSiire, txt仕入先From.Text)
     End Sub
-
-    Private Function fnc名称(ByVal dtb As DataTable, ByVal strCD As String) As String
-        If Not IsNumeric(strCD) Then Return ""
-        Dim rows() As DataRow = dtb.Select(dtb.Columns(0).ColumnName & " = " & CLng(strCD))
-        If rows.Length = 0 Then Return ""
-        Return rows(0)(1).ToString
-    End Function
 
     '入力チェック：範囲、日付、From＞To。誤りは mblnERR_On とメッセージ行へ
     Private Function fnc入力チェック() As Boolean

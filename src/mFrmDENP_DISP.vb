@@ -40,27 +40,21 @@ Namespace frmDENP_DISP
                 dtb明細.Columns.Add(strCol)
             Next
             For Each row As DataRow In dtb.Rows
-                dtb明細.Rows.Add(row("gyo"), row("bumon"), fnc名称(gdtbBUMON, row("bumon")), row("tanto"), fnc名称(gdtbTANTO, row("tanto")),
+                dtb明細.Rows.Add(row("gyo"), row("bumon"), cls共通.mCls共通.fncマスタ名称(gdtbBUMON, row("bumon")), row("tanto"), cls共通.mCls共通.fncマスタ名称(gdtbTANTO, row("tanto")),
                                  row("kubn"), Format(row("siire"), "#,##0"), Format(row("henpin"), "#,##0"), Format(row("tax"), "#,##0"),
                                  Format(row("sonota"), "#,##0"), Format(row("harai"), "#,##0"))
             Next
             dgv明細.DataSource = dtb明細
 
             lbl伝票種別.Text = If(gintInDenpNo = 36, "仕入伝票", "買掛伝票")
-            lbl店舗.Text = "店舗 : " & gintInTenpo & " " & fnc名称(gdtbTENPO, gintInTenpo)
-            lbl仕入先.Text = "仕入先 : " & gintInSiire & " " & fnc名称(gdtbSIIRE, gintInSiire)
+            lbl店舗.Text = "店舗 : " & gintInTenpo & " " & cls共通.mCls共通.fncマスタ名称(gdtbTENPO, gintInTenpo)
+            lbl仕入先.Text = "仕入先 : " & gintInSiire & " " & cls共通.mCls共通.fncマスタ名称(gdtbSIIRE, gintInSiire)
             If dtb.Rows.Count > 0 Then
                 lbl日付.Text = "伝票日付 : " & Format(dtb.Rows(0)("sdate"), "0000/00/00")
                 lbl伝票番号.Text = "伝票番号 : " & dtb.Rows(0)("denp")
             End If
 
         End Sub
-
-        Private Function fnc名称(ByVal dtb As DataTable, ByVal lngCD As Long) As String
-            Dim rows() As DataRow = dtb.Select(dtb.Columns(0).ColumnName & " = " & lngCD)
-            If rows.Length = 0 Then Return ""
-            Return rows(0)(1).ToString
-        End Function
 
         Private Sub mFrmDENP_DISP_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
             If e.KeyCode = Keys.F1 Then CntFP.cntFkey_Down_Chk(1)

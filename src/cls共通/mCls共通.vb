@@ -164,6 +164,16 @@ Namespace cls共通
         End Function
 
         ''' <summary>
+        ''' マスタの表（１列目コード、２列目名称）からコードの名称を返す。ないときは空。
+        ''' </summary>
+        Friend Shared Function fncマスタ名称(ByVal dtb As DataTable, ByVal objCD As Object) As String
+            If Not IsNumeric(objCD) Then Return ""
+            Dim rows() As DataRow = dtb.Select(dtb.Columns(0).ColumnName & " = " & CLng(objCD))
+            If rows.Length = 0 Then Return ""
+            Return rows(0)(1).ToString
+        End Function
+
+        ''' <summary>
         ''' SQL を実行して結果を返す。値は @p0, @p1 … のパラメータで渡す。
         ''' </summary>
         Friend Shared Function fncSQL(ByVal cnn As NpgsqlConnection, ByVal strSQL As String, ByVal ParamArray objPara() As Object) As DataTable

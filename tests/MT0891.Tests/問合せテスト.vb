@@ -28,8 +28,7 @@ Public Class 問合せテスト
               End Sub)
         Assert.Equal({"中央物産", "100-0001", "東京都千代田区千代田1-1", "中央ビル3F", "10", "20", "False", "10,000", "2", "12,500"}, str1)
         Assert.Equal({"関西総合商事", "99", "False", "4,000", "関西総合商事", "11,700"}, str2)
-        Dim strLog As String = IO.Path.Combine(str起動フォルダ, "LOG", "操作ログ_" & Format(Now, "yyyyMMdd") & ".log")
-        Assert.EndsWith("買掛問合せ表示（帳合）を表示しました。,仕入先 : 1002,担当者 : 1" & vbCrLf, IO.File.ReadAllText(strLog))
+        Assert.EndsWith("買掛問合せ表示（帳合）を表示しました。,仕入先 : 1002,担当者 : 1" & vbCrLf, fnc操作ログ())
     End Sub
 
     <Fact>

@@ -100,8 +100,7 @@ Public Class 条件入力テスト
               End Sub)
         Assert.Equal("00007", strHP)
         Assert.Contains("<Xml担当者>00007</Xml担当者>", IO.File.ReadAllText(str初期設定))
-        Dim strLog As String = IO.Path.Combine(str起動フォルダ, "LOG", "操作ログ_" & Format(Now, "yyyyMMdd") & ".log")
-        Assert.EndsWith("担当者を変更しました。,担当者 : 7" & vbCrLf, IO.File.ReadAllText(strLog))
+        Assert.EndsWith("担当者を変更しました。,担当者 : 7" & vbCrLf, fnc操作ログ())
     End Sub
 
     <Fact>

@@ -10,6 +10,11 @@ Friend Module 起動
     Friend ReadOnly str起動フォルダ As String = Application.StartupPath
     Friend ReadOnly str初期設定 As String = IO.Path.Combine(str起動フォルダ, "INI", "初期設定.xml")
     Friend ReadOnly str画面定義 As String = IO.Path.Combine(str起動フォルダ, "INI", "MT0891_買掛問合せ表.xml")
+    ''' <summary>今日の操作ログ</summary>
+    Friend Function fnc操作ログ() As String
+        Return IO.File.ReadAllText(IO.Path.Combine(str起動フォルダ, "LOG", "操作ログ_" & Format(Now, "yyyyMMdd") & ".log"))
+    End Function
+
     Private ReadOnly mstr初期設定 As String = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "INI", "初期設定.xml"))
     Private mex As Exception
 
