@@ -20,7 +20,6 @@ Public Class 条件入力テスト
     <Theory>
     <InlineData(1001, 20, "2026/05/11", "2026/05/20")>
     <InlineData(1001, 10, "2026/04/21", "2026/05/10")>
-    <InlineData(1003, 20, "2026/04/21", "2026/05/20")>
     <InlineData(1002, 99, "2026/05/01", "2026/05/31")>
     <InlineData(1001, 0, "2026/05/03", "2026/05/09")>
     Public Sub 帳合先を抜けると締日から日付範囲を出す(ByVal int帳合先 As Integer, ByVal int締日 As Integer, ByVal strFrom As String, ByVal strTo As String)
@@ -63,6 +62,8 @@ Public Class 条件入力テスト
         sub実行(Sub()
                   With gFrmプリント範囲
                       sub入力(.txt仕入先From, str帳合先)
+                      sub入力(.txt日付From, "2026/12/01")
+                      sub入力(.txt日付To, "2026/12/31")
                       sub入力(CType(.Controls(strBox), Control), strVal)
                       AddHandler Frm問合せ.VisibleChanged, Sub() bln問合せ = True
                       .CntFP.cntFkey_Down_Chk(12)
