@@ -202,12 +202,14 @@ Public Class FrmMT0891_問合せ
     End Sub
 
     ''' <summary>
-    ''' Opens the voucher detail for the grid's current row and waits until it closes. A current row
-    ''' must exist.
+    ''' Opens the voucher detail for the grid's current row and waits until it closes. With no
+    ''' current row (an empty grid) nothing opens.
     ''' </summary>
     Private Sub sub詳細表示処理()
 
         Dim stri区分 As Integer
+
+        If dgvMT0891.CurrentRow Is Nothing Then Exit Sub
 
         ' Option Strict Off converts the cell value to Integer implicitly.
         stri区分 = dgvMT0891.CurrentRow.Cells("KUBN").Value
@@ -263,6 +265,7 @@ Public Class FrmMT0891_問合せ
 
             ' Modal, so the grid keeps its current row until the detail closes.
             .ShowDialog()
+            .Dispose()
 
         End With
 

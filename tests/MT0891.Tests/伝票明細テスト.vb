@@ -30,6 +30,10 @@ Public Class 伝票明細テスト
                                   str明細.Add(CStr(Frm問合せ.dgvMT0891.CurrentRow.Index))
                               Next
                           End Sub)
+                  '行がなければ何も開かない
+                  sub問合せ("1001", "2026/12/20", "2026/12/31",
+                          Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                                    Invoke(Frm問合せ.dgvMT0891, {EventArgs.Empty}))
               End Sub)
         Assert.Equal({"仕入伝票 店舗 : 1 本店 仕入先 : 2001 山田食品 伝票日付 : 2026/11/05 伝票番号 : 101",
                       "1,10,食品,1,山田,1,8,000,0,800,0,0",
