@@ -1539,7 +1539,8 @@ Public Class mFrmMT0891
                     If fnc実行条件チェック() Then
 
                         Call sub問合せ実行処理()
-                        Call sub問合せ実行()
+                        ' After a failed extraction the inquiry screen is not shown.
+                        If mdecRec_Cnt <> 0 Then Call sub問合せ実行()
 
                         .CntFP.cntsubFP_Disp(1)
                     End If
@@ -1741,6 +1742,7 @@ Public Class mFrmMT0891
             Else
                 bitmap.Save("LOCALUSER\" & gobjCommDB.gstrUSER_ID & "\ScreenImage.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
             End If
+            bitmap.Dispose()
 
         End If
 
@@ -1855,13 +1857,14 @@ Public Class mFrmMT0891
             .mint締日 = gint締日
 
             ' Totals are reset before each display because sub合計を作成する adds onto them. mintZan_S is
-            ' left alone, since sub前残取得処理_1 has just set it.
+            ' left alone, since sub前残取得処理_1 has just set it; with no rows the closing balance is
+            ' the opening balance.
             mintSiire = 0
             mintHenpin = 0
             mintTax = 0
             mintSonota = 0
             mintHarai = 0
-            mintZan_E = 0
+            mintZan_E = mintZan_S
 
             '問合せ画面サイズ調整
             If gdtbMain.Rows.Count > 16 Then
@@ -1899,8 +1902,8 @@ Public Class mFrmMT0891
             mintHarai = mintHarai + CInt(Row("HARAI"))
 
             ' The closing balance is not a sum but the ZAN of the last row in the sorted table.
-            ' With no rows it stays at the 0 set in sub問合せ実行. CInt raises an OverflowException for
-            ' totals beyond about 2.1 billion either way.
+            ' With no rows it stays at the opening balance set in sub問合せ実行. CInt raises an
+            ' OverflowException for totals beyond about 2.1 billion either way.
             mintZan_E = CInt(Row("ZAN"))
         Next
 
@@ -2041,14 +2044,15 @@ Public Class mFrmMT0891
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''
             '前残高を取得する
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''
-            Call sub前残高取得()
             mdecRec_Cnt = 1
+            Call sub前残高取得()
 
             ' Rows from an earlier query are dropped so their keys cannot merge with the new rows.
             gdtbMain.Clear()
 
 
-            Call sub伝票明細取得()
+            ' Without an opening balance the running balance has no seed, so no details are fetched.
+            If mdecRec_Cnt <> 0 Then Call sub伝票明細取得()
 
             '問合せＤａｔａＴａｂｌｅを更新
             dtvbHyouji = gdtbMain.DefaultView
@@ -2072,7 +2076,7 @@ Public Class mFrmMT0891
             .CntFP.mcntFPstrMsg = ""
             .CntFP.cntsubFP_Disp(5)
 
-            ' mdecRec_Cnt is 0 here only when subErr_Syori ran during the detail fetch. An empty
+            ' mdecRec_Cnt is 0 here only when subErr_Syori ran during either fetch. An empty
             ' result leaves it at 1.
             If mdecRec_Cnt = 0 Then
 

@@ -44,12 +44,42 @@ Public Class 問合せテスト
                                   str列.Add(String.Join(" ", { .lblZan_S.Text, .lblSiire.Text, .lblHenpin.Text, .lblTax.Text, .lblSonota.Text, .lblHarai.Text, .lblZan_E.Text}))
                               End With
                           End Sub)
+                  '期間に明細がなければ残高は前残のまま
+                  sub問合せ("1001", "2026/12/20", "2026/12/31",
+                          Sub() str列.Add(String.Join(" ", {CStr(Frm問合せ.dgvMT0891.Rows.Count), Frm問合せ.lblZan_S.Text, Frm問合せ.lblZan_E.Text})))
               End Sub)
         Assert.Equal({"20261105,20261105,20261115,20261205,20261210,20261120,20261212,20261218",
                       "8800,11000,9900,15400,12400,12500,12550,12550",
                       "仕入,仕入,返品,仕入,仕入（買掛）,仕入（円）,消費税,その他（円）",
                       "明細,明細,明細,明細,参照,参照,参照,参照",
-                      "0 15,100 -1,000 1,450 300 3,000 12,550"}, str列)
+                      "0 15,100 -1,000 1,450 300 3,000 12,550",
+                      "0 12,550 12,550"}, str列)
+    End Sub
+
+    <Fact>
+    Public Sub 前残が取れなければ明細を取らず問合せ画面も出さない()
+        Dim int抽出 As Integer, int箱 As Integer, bln問合せ As Boolean
+        sub実行(Sub()
+                  '1回目（前残）の抽出だけ接続を外して失敗させる
+                  Dim cnn As Npgsql.NpgsqlConnection = gFrm買掛売掛明細.gcnnMate
+                  AddHandler gFrm買掛売掛明細.VisibleChanged, Sub()
+                                                              If Not gFrm買掛売掛明細.Visible Then Exit Sub
+                                                              int抽出 += 1
+                                                              gFrm買掛売掛明細.gcnnMate = If(int抽出 = 1, Nothing, cnn)
+                                                          End Sub
+                  Dim tmr As New System.Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
+                  AddHandler tmr.Tick, Sub()
+                                           For Each frm As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso f.GetType.Name = "MessageBoxForm").ToList
+                                               int箱 += 1
+                                               frm.Close()
+                                           Next
+                                       End Sub
+                  sub問合せ("1001", "2026/12/01", "2026/12/31", Sub() bln問合せ = True)
+                  tmr.Dispose()
+              End Sub)
+        'エラーと対象データなしの２つ
+        Assert.Equal({1, 2}, {int抽出, int箱})
+        Assert.False(bln問合せ)
     End Sub
 
     <Fact>
