@@ -3,6 +3,12 @@
 '-------------------------------------------------------------------------------
 Public Class 伝票明細テスト
 
+    ''' <summary>問合せ画面の明細をダブルクリック</summary>
+    Private Sub subダブルクリック()
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(Frm問合せ.dgvMT0891, {EventArgs.Empty})
+    End Sub
+
     <Fact>
     Public Sub 行をダブルクリックするとその伝票を出しF1で閉じても行は変わらない()
         Dim str明細 As New List(Of String)
@@ -24,16 +30,12 @@ Public Class 伝票明細テスト
                                                     .CntFP.cntFkey_Down_Chk(1)
                                                 End With
                                             End Sub)
-                                  'ダブルクリック
-                                  GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                                      Invoke(Frm問合せ.dgvMT0891, {EventArgs.Empty})
+                                  subダブルクリック()
                                   str明細.Add(CStr(Frm問合せ.dgvMT0891.CurrentRow.Index))
                               Next
                           End Sub)
                   '行がなければ何も開かない
-                  sub問合せ("1001", "2026/12/20", "2026/12/31",
-                          Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                                    Invoke(Frm問合せ.dgvMT0891, {EventArgs.Empty}))
+                  sub問合せ("1001", "2026/12/20", "2026/12/31", AddressOf subダブルクリック)
               End Sub)
         Assert.Equal({"仕入伝票 店舗 : 1 本店 仕入先 : 2001 山田食品 伝票日付 : 2026/11/05 伝票番号 : 101",
                       "1,10,食品,1,山田,1,8,000,0,800,0,0",
