@@ -53,7 +53,7 @@ Public Class FrmMT0891_問合せ
     '   引数：なし
     '   備考：
     '******************************************************************************
-    Private Sub FrmMT0891_カレンダー_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub FrmMT0891_問合せ_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
     End Sub
 
@@ -62,7 +62,7 @@ Public Class FrmMT0891_問合せ
     '   引数：なし
     '   備考：
     '******************************************************************************
-    Private Sub FrmMT0891_カレンダー_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub FrmMT0891_問合せ_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         '***** HED CNTL の初期化 as cntHP *****
         CntHP.mcntHP_Init()
@@ -129,7 +129,7 @@ Public Class FrmMT0891_問合せ
     '   引数：なし
     '   備考：
     '******************************************************************************
-    Private Sub FrmMT0891_カレンダー_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub FrmMT0891_問合せ_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' KeyPreview is set, so these keys arrive here before the grid gets them. Keys.F1 to
         ' Keys.F12 are consecutive, so F5 minus F1 plus 1 gives 5.
         If e.KeyCode >= System.Windows.Forms.Keys.F1 And e.KeyCode <= System.Windows.Forms.Keys.F12 Then
@@ -207,12 +207,12 @@ Public Class FrmMT0891_問合せ
     ''' </summary>
     Private Sub sub詳細表示処理()
 
-        Dim stri区分 As Integer
+        Dim int区分 As Integer
 
         If dgvMT0891.CurrentRow Is Nothing Then Exit Sub
 
         ' Option Strict Off converts the cell value to Integer implicitly.
-        stri区分 = dgvMT0891.CurrentRow.Cells("KUBN").Value
+        int区分 = dgvMT0891.CurrentRow.Cells("KUBN").Value
 
         With New frmDENP_DISP.mFrmDENP_DISP
 
@@ -251,7 +251,7 @@ Public Class FrmMT0891_問合せ
             Next
 
             ' Kinds below 4 open with 36, all others with 41.
-            If stri区分 < 4 Then
+            If int区分 < 4 Then
                 .gintInDenpNo = 36
             Else
                 .gintInDenpNo = 41
@@ -259,7 +259,7 @@ Public Class FrmMT0891_問合せ
             .gintInKaisya = gintIni会社
             .gintInSdate = 0
             .gintInTenpo = dgvMT0891.CurrentRow.Cells("TENPO").Value
-            .gintInKubn = stri区分
+            .gintInKubn = int区分
             .gintInSiire = dgvMT0891.CurrentRow.Cells("SIIRECD").Value
             .gintInSEQ = dgvMT0891.CurrentRow.Cells("SEQ").Value
 
