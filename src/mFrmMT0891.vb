@@ -375,7 +375,7 @@ Public Class mFrmMT0891
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub FrmMT0891_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub mFrmMT0891_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         Dim i As Integer
 
@@ -957,7 +957,6 @@ Public Class mFrmMT0891
     ' ***********************************************************************************
     Private Sub subＣＳＶ書出処理()
 
-        Dim strFileName As String
         Dim intRtn As Integer
 
         With gobjCommDB
@@ -989,7 +988,6 @@ Public Class mFrmMT0891
 
         gobjCommDB.pfcCSV_Write_Main()
 
-        strFileName = gobjCommDB.mstrCSV_Write_File_Name
         intRtn = gobjCommDB.mintCSV_Write_Status
 
         ' Status 0 is success, 1 failure and 2 cancel, as in subPDFFile_Out; any other value shows
@@ -1311,33 +1309,33 @@ Public Class mFrmMT0891
     '------------
     Private Sub subMain_Insert()
 
-        Dim strFind As DataRow
+        Dim rowNew As DataRow
 
-        strFind = gdtbMain.NewRow()
+        rowNew = gdtbMain.NewRow()
 
-        strFind("SDATE") = gItemData.intDate
-        strFind("TENPO") = gItemData.intTenpo
+        rowNew("SDATE") = gItemData.intDate
+        rowNew("TENPO") = gItemData.intTenpo
 
-        strFind("SEQ") = gItemData.intSEQ
-        strFind("DENP") = gItemData.intDENP
-        strFind("LINE") = gItemData.intLine
+        rowNew("SEQ") = gItemData.intSEQ
+        rowNew("DENP") = gItemData.intDENP
+        rowNew("LINE") = gItemData.intLine
 
-        strFind("DENP") = 0
-        strFind("KUBN") = 0
-        strFind("KUBNNM") = ""
+        rowNew("DENP") = 0
+        rowNew("KUBN") = 0
+        rowNew("KUBNNM") = ""
 
-        strFind("SIIRE") = 0
-        strFind("HENPIN") = 0
-        strFind("TAX") = 0
-        strFind("SONOTA") = 0
-        strFind("HARAI") = 0
-        strFind("ZAN") = 0
-        strFind("SIIRECD") = 0
+        rowNew("SIIRE") = 0
+        rowNew("HENPIN") = 0
+        rowNew("TAX") = 0
+        rowNew("SONOTA") = 0
+        rowNew("HARAI") = 0
+        rowNew("ZAN") = 0
+        rowNew("SIIRECD") = 0
 
         ' The update runs before Rows.Add, so the amounts are summed onto the zeros above and the
         ' row enters the table with DENP and the name columns already final.
-        Call subMain_Update(strFind)
-        gdtbMain.Rows.Add(strFind)
+        Call subMain_Update(rowNew)
+        gdtbMain.Rows.Add(rowNew)
 
     End Sub
     '------------
@@ -1955,7 +1953,6 @@ Public Class mFrmMT0891
     '   *******************************************************************************
     Private Function subPDFFile_Out() As Integer
 
-        Dim strFileName As String
         Dim intRtn As Integer
 
         gobjCommDB.mstrCSV_Write_Title = Replace(Replace(gHeaderTitle, "　", ""), " ", "") & "ＰＤＦ書出し"
@@ -1968,7 +1965,6 @@ Public Class mFrmMT0891
 
         gobjCommDB.pfcCSV_Write_Main()
 
-        strFileName = gobjCommDB.mstrCSV_Write_File_Name
         intRtn = gobjCommDB.mintCSV_Write_Status
 
 
