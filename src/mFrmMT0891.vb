@@ -490,8 +490,8 @@ Public Class mFrmMT0891
             .CntFP.mcntFPcolBColor(C_F設定) = Color.LightGray
             .CntFP.mcntFPcolFColor(C_F設定) = Color.Black
 
-            ' C_クラスT (24) is only an upper bound here; slots 1 to 24 are copied into Fkey.
-            For i = C_F終了 To C_クラスT
+            ' Slots 1 to 24 are copied into Fkey.
+            For i = 1 To 24
                 .Fkey(i) = .CntFP.mcntFPintF_FUNC(i)
             Next
             .CntFP.cntsubFP_Disp(1)
@@ -691,79 +691,79 @@ Public Class mFrmMT0891
         Call sub各項目定義変換処理(strData, 0)
 
         strData = Split(mXml画面定義.Xml店舗, ",")
-        Call sub各項目定義変換処理(strData, 1)
+        Call sub各項目定義変換処理(strData, C_店舗)
 
         strData = Split(mXml画面定義.Xml年月, ",")
-        Call sub各項目定義変換処理(strData, 2)
+        Call sub各項目定義変換処理(strData, C_年月)
 
         strData = Split(mXml画面定義.Xml日付, ",")
-        Call sub各項目定義変換処理(strData, 3)
+        Call sub各項目定義変換処理(strData, C_日付)
 
         strData = Split(mXml画面定義.Xml大分類, ",")
-        Call sub各項目定義変換処理(strData, 4)
+        Call sub各項目定義変換処理(strData, C_大分)
 
         strData = Split(mXml画面定義.Xml分類, ",")
-        Call sub各項目定義変換処理(strData, 5)
+        Call sub各項目定義変換処理(strData, C_分類)
 
         strData = Split(mXml画面定義.Xml部門, ",")
-        Call sub各項目定義変換処理(strData, 6)
+        Call sub各項目定義変換処理(strData, C_部門)
 
         strData = Split(mXml画面定義.Xml仕入先, ",")
-        Call sub各項目定義変換処理(strData, 7)
+        Call sub各項目定義変換処理(strData, C_仕入先)
 
         strData = Split(mXml画面定義.Xmlメーカー, ",")
-        Call sub各項目定義変換処理(strData, 8)
+        Call sub各項目定義変換処理(strData, C_メーカー)
 
         strData = Split(mXml画面定義.Xml商品, ",")
-        Call sub各項目定義変換処理(strData, 9)
+        Call sub各項目定義変換処理(strData, C_商品)
 
         strData = Split(mXml画面定義.Xml得意先, ",")
-        Call sub各項目定義変換処理(strData, 10)
+        Call sub各項目定義変換処理(strData, C_得意先)
 
         strData = Split(mXml画面定義.Xml担当者, ",")
-        Call sub各項目定義変換処理(strData, 11)
+        Call sub各項目定義変換処理(strData, C_担当者)
 
         strData = Split(mXml画面定義.Xmlクラス, ",")
-        Call sub各項目定義変換処理(strData, 12)
+        Call sub各項目定義変換処理(strData, C_クラス)
 
         strData = Split(mXml画面定義.Xml委託, ",")
-        Call sub各項目定義変換処理(strData, 13)
+        Call sub各項目定義変換処理(strData, C_委託)
 
         strData = Split(mXml画面定義.Xmlレポート, ",")
-        Call sub各項目定義変換処理(strData, 14)
+        Call sub各項目定義変換処理(strData, C_レポート)
 
         strData = Split(mXml画面定義.Xmlレジ, ",")
-        Call sub各項目定義変換処理(strData, 15)
+        Call sub各項目定義変換処理(strData, C_レジ)
 
         '### CheckBox ###
         strData = Split(mXml画面定義.Xmlチェック1, ",")
-        Call subチェックボックス定義変換処理(strData, 1)
+        Call subチェックボックス定義変換処理(strData, C_チェック1)
 
         strData = Split(mXml画面定義.Xmlチェック2, ",")
-        Call subチェックボックス定義変換処理(strData, 2)
+        Call subチェックボックス定義変換処理(strData, C_チェック2)
 
         '### RadioBox ###
         strData = Split(mXml画面定義.Xmlラジオ1, ",")
-        Call subラジオボックス定義変換処理(strData, 1)
+        Call subラジオボックス定義変換処理(strData, C_ラジオ1)
 
         strData = Split(mXml画面定義.Xmlラジオ2, ",")
-        Call subラジオボックス定義変換処理(strData, 2)
+        Call subラジオボックス定義変換処理(strData, C_ラジオ2)
 
         strData = Split(mXml画面定義.Xmlラジオ3, ",")
-        Call subラジオボックス定義変換処理(strData, 3)
+        Call subラジオボックス定義変換処理(strData, C_ラジオ3)
 
         '### 帳票ヘッダー ###
         strData = Split(mXml画面定義.Xml帳票ヘッダーA, ",")
-        Call sub帳票ヘッダー項目定義変換処理(strData, 1)
+        Call sub帳票ヘッダー項目定義変換処理(strData, C_ヘッダー1)
 
         strData = Split(mXml画面定義.Xml帳票ヘッダーB, ",")
-        Call sub帳票ヘッダー項目定義変換処理(strData, 2)
+        Call sub帳票ヘッダー項目定義変換処理(strData, C_ヘッダー2)
 
         strData = Split(mXml画面定義.Xml帳票ヘッダーC, ",")
-        Call sub帳票ヘッダー項目定義変換処理(strData, 3)
+        Call sub帳票ヘッダー項目定義変換処理(strData, C_ヘッダー3)
 
         strData = Split(mXml画面定義.Xml帳票ヘッダーD, ",")
-        Call sub帳票ヘッダー項目定義変換処理(strData, 4)
+        Call sub帳票ヘッダー項目定義変換処理(strData, C_ヘッダー4)
 
         gstrPrinterNm = mXml画面定義.Xmlプリンター
 
@@ -801,10 +801,10 @@ Public Class mFrmMT0891
     ''' </remarks>
     Private Sub sub帳票ヘッダー項目定義変換処理(ByVal strData() As String, ByVal intI As Integer)
 
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm1 = strData(C_ヘッダー1)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm2 = strData(C_ヘッダー2)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm3 = strData(C_ヘッダー3)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm4 = strData(C_ヘッダー4)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm1 = strData(1)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm2 = strData(2)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm3 = strData(3)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm4 = strData(4)
         gudt帳票ヘッダー項目Data(intI).mstrHeaderNm5 = strData(5)
         gudt帳票ヘッダー項目Data(intI).mstrHeaderNm6 = strData(6)
         gudt帳票ヘッダー項目Data(intI).mstrHeaderNm7 = strData(7)
@@ -818,22 +818,21 @@ Public Class mFrmMT0891
         gudt帳票ヘッダー項目Data(intI).mstrHeaderNm15 = strData(15)
         gudt帳票ヘッダー項目Data(intI).mstrHeaderNm16 = strData(16)
         gudt帳票ヘッダー項目Data(intI).mstrHeaderNm17 = strData(17)
-        ' C_商品T through C_レジT are 18 to 30 and serve here only as field positions, so each header
-        ' line must split into at least 31 fields.
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm18 = strData(C_商品T)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm19 = strData(C_得意先F)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm20 = strData(C_得意先T)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm21 = strData(C_担当者F)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm22 = strData(C_担当者T)
+        ' Fields up to 30 are read, so each header line must split into at least 31 fields.
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm18 = strData(18)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm19 = strData(19)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm20 = strData(20)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm21 = strData(21)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm22 = strData(22)
 
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm23 = strData(C_クラスF)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm24 = strData(C_クラスT)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm25 = strData(C_委託F)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm26 = strData(C_委託T)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm27 = strData(C_レポートF)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm28 = strData(C_レポートT)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm29 = strData(C_レジF)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm30 = strData(C_レジT)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm23 = strData(23)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm24 = strData(24)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm25 = strData(25)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm26 = strData(26)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm27 = strData(27)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm28 = strData(28)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm29 = strData(29)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm30 = strData(30)
 
     End Sub
     Private Sub subチェックボックス定義変換処理(ByVal strData() As String, ByVal intI As Integer)
@@ -856,22 +855,21 @@ Public Class mFrmMT0891
         gudtチェックボックス項目Data(intI).mblnchkNm3Flag = strData(15)
         gudtチェックボックス項目Data(intI).mintchkNm3_X = strData(16)
         gudtチェックボックス項目Data(intI).mintchkNm3_Y = strData(17)
-        ' As in the header conversion, the item constants supply positions 18 to 30, so a checkbox
-        ' line needs at least 31 fields.
-        gudtチェックボックス項目Data(intI).mstrchkNm3 = strData(C_商品T)
-        gudtチェックボックス項目Data(intI).mblnchkNm4Flag = strData(C_得意先F)
-        gudtチェックボックス項目Data(intI).mintchkNm4_X = strData(C_得意先T)
-        gudtチェックボックス項目Data(intI).mintchkNm4_Y = strData(C_担当者F)
-        gudtチェックボックス項目Data(intI).mstrchkNm4 = strData(C_担当者T)
-        gudtチェックボックス項目Data(intI).mblnchkNm5Flag = strData(C_クラスF)
-        gudtチェックボックス項目Data(intI).mintchkNm5_X = strData(C_クラスT)
-        gudtチェックボックス項目Data(intI).mintchkNm5_Y = strData(C_委託F)
-        gudtチェックボックス項目Data(intI).mstrchkNm5 = strData(C_委託T)
+        ' As in the header conversion, a checkbox line needs at least 31 fields.
+        gudtチェックボックス項目Data(intI).mstrchkNm3 = strData(18)
+        gudtチェックボックス項目Data(intI).mblnchkNm4Flag = strData(19)
+        gudtチェックボックス項目Data(intI).mintchkNm4_X = strData(20)
+        gudtチェックボックス項目Data(intI).mintchkNm4_Y = strData(21)
+        gudtチェックボックス項目Data(intI).mstrchkNm4 = strData(22)
+        gudtチェックボックス項目Data(intI).mblnchkNm5Flag = strData(23)
+        gudtチェックボックス項目Data(intI).mintchkNm5_X = strData(24)
+        gudtチェックボックス項目Data(intI).mintchkNm5_Y = strData(25)
+        gudtチェックボックス項目Data(intI).mstrchkNm5 = strData(26)
 
-        gudtチェックボックス項目Data(intI).mblnchkNm6Flag = strData(C_レポートF)
-        gudtチェックボックス項目Data(intI).mintchkNm6_X = strData(C_レポートT)
-        gudtチェックボックス項目Data(intI).mintchkNm6_Y = strData(C_レジF)
-        gudtチェックボックス項目Data(intI).mstrchkNm6 = strData(C_レジT)
+        gudtチェックボックス項目Data(intI).mblnchkNm6Flag = strData(27)
+        gudtチェックボックス項目Data(intI).mintchkNm6_X = strData(28)
+        gudtチェックボックス項目Data(intI).mintchkNm6_Y = strData(29)
+        gudtチェックボックス項目Data(intI).mstrchkNm6 = strData(30)
 
     End Sub
     Private Sub subラジオボックス定義変換処理(ByVal strData() As String, ByVal intI As Integer)
@@ -893,22 +891,21 @@ Public Class mFrmMT0891
         gudtラジオボックス項目Data(intI).mblnchkNm3Flag = strData(15)
         gudtラジオボックス項目Data(intI).mintchkNm3_X = strData(16)
         gudtラジオボックス項目Data(intI).mintchkNm3_Y = strData(17)
-        ' Positions 18 to 30 again come from the item constants, so a radio line needs at least 31
-        ' fields.
-        gudtラジオボックス項目Data(intI).mstrchkNm3 = strData(C_商品T)
-        gudtラジオボックス項目Data(intI).mblnchkNm4Flag = strData(C_得意先F)
-        gudtラジオボックス項目Data(intI).mintchkNm4_X = strData(C_得意先T)
-        gudtラジオボックス項目Data(intI).mintchkNm4_Y = strData(C_担当者F)
-        gudtラジオボックス項目Data(intI).mstrchkNm4 = strData(C_担当者T)
-        gudtラジオボックス項目Data(intI).mblnchkNm5Flag = strData(C_クラスF)
-        gudtラジオボックス項目Data(intI).mintchkNm5_X = strData(C_クラスT)
-        gudtラジオボックス項目Data(intI).mintchkNm5_Y = strData(C_委託F)
-        gudtラジオボックス項目Data(intI).mstrchkNm5 = strData(C_委託T)
+        ' A radio line also needs at least 31 fields.
+        gudtラジオボックス項目Data(intI).mstrchkNm3 = strData(18)
+        gudtラジオボックス項目Data(intI).mblnchkNm4Flag = strData(19)
+        gudtラジオボックス項目Data(intI).mintchkNm4_X = strData(20)
+        gudtラジオボックス項目Data(intI).mintchkNm4_Y = strData(21)
+        gudtラジオボックス項目Data(intI).mstrchkNm4 = strData(22)
+        gudtラジオボックス項目Data(intI).mblnchkNm5Flag = strData(23)
+        gudtラジオボックス項目Data(intI).mintchkNm5_X = strData(24)
+        gudtラジオボックス項目Data(intI).mintchkNm5_Y = strData(25)
+        gudtラジオボックス項目Data(intI).mstrchkNm5 = strData(26)
 
-        gudtラジオボックス項目Data(intI).mblnchkNm6Flag = strData(C_レポートF)
-        gudtラジオボックス項目Data(intI).mintchkNm6_X = strData(C_レポートT)
-        gudtラジオボックス項目Data(intI).mintchkNm6_Y = strData(C_レジF)
-        gudtラジオボックス項目Data(intI).mstrchkNm6 = strData(C_レジT)
+        gudtラジオボックス項目Data(intI).mblnchkNm6Flag = strData(27)
+        gudtラジオボックス項目Data(intI).mintchkNm6_X = strData(28)
+        gudtラジオボックス項目Data(intI).mintchkNm6_Y = strData(29)
+        gudtラジオボックス項目Data(intI).mstrchkNm6 = strData(30)
 
 
     End Sub
@@ -936,7 +933,7 @@ Public Class mFrmMT0891
         gudt項目Data(intI).mstrMemo1 = strData(17)
         ' Field 18 is the last one read, so a layout line needs at least 19 comma-separated
         ' fields. Field 0, the Use/Notuse tag, is never read.
-        gudt項目Data(intI).mstrMemo2 = strData(C_商品T)
+        gudt項目Data(intI).mstrMemo2 = strData(18)
 
 
     End Sub
@@ -960,15 +957,12 @@ Public Class mFrmMT0891
         Dim intRtn As Integer
 
         With gobjCommDB
-            ' C_委託T is 26. Here and in the other FncGET_MSG calls of this region, the item
-            ' constants serve only as message numbers.
-            If .FncGET_MSG(C_委託T, C_委託T) Then
+            If .FncGET_MSG(26, 26) Then
                 gFrmプリント範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
             End If
         End With
 
-        ' C_F印刷 is 5, so this is the same message-line refresh as cntsubFP_Disp(5).
-        gFrmプリント範囲.CntFP.cntsubFP_Disp(C_F印刷)
+        gFrmプリント範囲.CntFP.cntsubFP_Disp(5)
 
 
         gobjCommDB.mstrCSV_Write_Title = Replace(gHeaderTitle, "　", "") & "ＣＳＶ書出し"
@@ -999,12 +993,12 @@ Public Class mFrmMT0891
                 If fncCSV_Write_Item() = True Then
 
                     With gobjCommDB
-                        If .FncGET_MSG(C_レポートF, C_レポートF) Then
+                        If .FncGET_MSG(27, 27) Then
                             gFrmプリント範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                         End If
                     End With
 
-                    gFrmプリント範囲.CntFP.cntsubFP_Disp(C_F印刷)
+                    gFrmプリント範囲.CntFP.cntsubFP_Disp(5)
 
                     gstrIniCSV_WRITE_PATHLast = gobjCommDB.mstrCSV_Write_Path
                 End If
@@ -1013,10 +1007,10 @@ Public Class mFrmMT0891
         ElseIf intRtn = 1 Then
 
             With gobjCommDB
-                If .FncGET_MSG(C_担当者F, C_担当者F) Then
+                If .FncGET_MSG(21, 21) Then
                     gFrmプリント範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                 End If
-                gFrmプリント範囲.CntFP.cntsubFP_Disp(C_F印刷)
+                gFrmプリント範囲.CntFP.cntsubFP_Disp(5)
             End With
 
             Exit Sub
@@ -1024,10 +1018,10 @@ Public Class mFrmMT0891
         ElseIf intRtn = 2 Then
 
             With gobjCommDB
-                If .FncGET_MSG(C_担当者T, C_担当者T) Then
+                If .FncGET_MSG(22, 22) Then
                     gFrmプリント範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                 End If
-                gFrmプリント範囲.CntFP.cntsubFP_Disp(C_F印刷)
+                gFrmプリント範囲.CntFP.cntsubFP_Disp(5)
             End With
 
             Exit Sub
@@ -1035,10 +1029,10 @@ Public Class mFrmMT0891
         Else
 
             With gobjCommDB
-                If .FncGET_MSG(C_得意先T, C_得意先T) Then
+                If .FncGET_MSG(20, 20) Then
                     gFrmプリント範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                 End If
-                gFrmプリント範囲.CntFP.cntsubFP_Disp(C_F印刷)
+                gFrmプリント範囲.CntFP.cntsubFP_Disp(5)
             End With
 
         End If
@@ -1066,7 +1060,7 @@ Public Class mFrmMT0891
 
         Else
             With gobjCommDB
-                If .FncGET_MSG(C_得意先T, C_得意先T) Then
+                If .FncGET_MSG(20, 20) Then
                     MsgBox(.mstrMsg_1, MsgBoxStyle.OkOnly)
                 End If
             End With
@@ -1089,7 +1083,7 @@ Public Class mFrmMT0891
             fncCSV_Write_Title = True
         Else
             With gobjCommDB
-                If .FncGET_MSG(C_得意先T, C_得意先T) Then
+                If .FncGET_MSG(20, 20) Then
                     MsgBox(.mstrMsg_1, MsgBoxStyle.OkOnly)
                 End If
             End With
@@ -1491,11 +1485,11 @@ Public Class mFrmMT0891
                     subScreenImage_Get()
 
                     With gobjCommDB
-                        If .FncGET_MSG(C_クラスT, C_クラスT) Then
+                        If .FncGET_MSG(24, 24) Then
                             Frm問合せ.CntFP.mcntFPstrMsg = .mstrMsg_1
                         End If
                     End With
-                    Frm問合せ.CntFP.cntsubFP_Disp(C_F印刷)
+                    Frm問合せ.CntFP.cntsubFP_Disp(5)
                     ' Refresh repaints the message before ShowDialog blocks the thread.
                     Frm問合せ.CntFP.Refresh()
 
@@ -1508,13 +1502,13 @@ Public Class mFrmMT0891
 
                     '      メッセージ出力表示
                     With gobjCommDB
-                        If .FncGET_MSG(C_委託F, C_委託F) Then
+                        If .FncGET_MSG(25, 25) Then
                             Frm問合せ.CntFP.mcntFPstrMsg = .mstrMsg_1
                         End If
 
                     End With
 
-                    Frm問合せ.CntFP.cntsubFP_Disp(C_F印刷)
+                    Frm問合せ.CntFP.cntsubFP_Disp(5)
                     Frm問合せ.CntFP.Refresh()
 
 
@@ -1972,36 +1966,36 @@ Public Class mFrmMT0891
         If intRtn = 0 Then  ' OK
 
             With gobjCommDB
-                If .FncGET_MSG(C_レジF, C_レジF) Then
+                If .FncGET_MSG(29, 29) Then
                     gFrmプリント範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                 End If
             End With
-            gFrmプリント範囲.CntFP.cntsubFP_Disp(C_F印刷)
+            gFrmプリント範囲.CntFP.cntsubFP_Disp(5)
 
         ElseIf intRtn = 1 Then  ' NG
 
             With gobjCommDB
-                If .FncGET_MSG(C_担当者F, C_担当者F) Then
+                If .FncGET_MSG(21, 21) Then
                     gFrmプリント範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                 End If
-                gFrmプリント範囲.CntFP.cntsubFP_Disp(C_F印刷)
+                gFrmプリント範囲.CntFP.cntsubFP_Disp(5)
             End With
 
         ElseIf intRtn = 2 Then ' Cancel
 
             With gobjCommDB
-                If .FncGET_MSG(C_クラスF, C_クラスF) Then
+                If .FncGET_MSG(23, 23) Then
                     gFrmプリント範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                 End If
-                gFrmプリント範囲.CntFP.cntsubFP_Disp(C_F印刷)
+                gFrmプリント範囲.CntFP.cntsubFP_Disp(5)
             End With
 
         Else
             With gobjCommDB
-                If .FncGET_MSG(C_得意先T, C_得意先T) Then
+                If .FncGET_MSG(20, 20) Then
                     gFrmプリント範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                 End If
-                gFrmプリント範囲.CntFP.cntsubFP_Disp(C_F印刷)
+                gFrmプリント範囲.CntFP.cntsubFP_Disp(5)
             End With
         End If
 
@@ -2033,7 +2027,7 @@ Public Class mFrmMT0891
                 If .FncGET_MSG(37, 37) Then
                     gFrmプリント範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                 End If
-                gFrmプリント範囲.CntFP.cntsubFP_Disp(C_F印刷)
+                gFrmプリント範囲.CntFP.cntsubFP_Disp(5)
             End With
 
 
@@ -2153,15 +2147,15 @@ Public Class mFrmMT0891
             .gPara基本(12).intGroup = C_基本
             '   *** 取得条件 ***
             '   日売、週売、月売
-            .gPara取得(C_P部門売上).blnGetFlag = True
-            .gPara取得(C_P部門売上).intTotal41 = 1
+            .gPara取得(1).blnGetFlag = True
+            .gPara取得(1).intTotal41 = 1
             .gPara取得(2).blnGetFlag = True
             .gPara取得(2).intTotal41 = 1
             '   分類
-            .gPara取得(C_RBN2_1).blnGetFlag = True
+            .gPara取得(41).blnGetFlag = True
 
             '   *** 明細条件 ***
-            .gPara明細(C_P部門売上).blnGetFlag = True
+            .gPara明細(1).blnGetFlag = True
 
 
             ' ShowDialog runs the extraction. gblnCancel is True when it did not complete, and
@@ -2246,8 +2240,7 @@ Public Class mFrmMT0891
             .gPara明細(5).blnGetFlag = True
             .gPara明細(6).blnGetFlag = True
 
-            ' C_得意先F is 19 and serves here only as a plain index.
-            .gPara明細(C_得意先F).blnGetFlag = True
+            .gPara明細(19).blnGetFlag = True
             .gPara明細(16).blnGetFlag = True
 
 
