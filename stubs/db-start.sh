@@ -10,7 +10,9 @@ if [ ! -f "$DATA/PG_VERSION" ]; then
     mkdir -p "$DATA" && chown postgres "$DATA"
     runuser -u postgres -- "$BIN/initdb" -D "$DATA" -E UTF8 --locale=C.UTF-8 -A trust >/dev/null
 fi
-if ! runuser -u postgres -- "$BIN/pg_ctl" -D "$DATA" status >/dev/null 2>&1; then
+if ! pg_isready -q -h 127.0.0.1 -p 5432; then
+    # lock files left by an earlier machine's run may name a live process of this one
+    rm -f "$DATA/postmaster.pid" /tmp/.s.PGSQL.5432.lock
     runuser -u postgres -- "$BIN/pg_ctl" -D "$DATA" -l "$DATA/server.log" -w \
         -o "-c listen_addresses=127.0.0.1 -c port=5432 -k /tmp" start >/dev/null
 fi
